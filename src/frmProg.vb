@@ -1,0 +1,6 @@
+''' <summary>
+''' 変換処理中の進捗表示
+''' </summary>
+Public Class frmProg
+
+End Class
