@@ -473,7 +473,14 @@ Public Class frmChange
                             NowLineKigou = rtnStrKigouPadLeft
 
                         Else
-                            vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intElements, "0")
+                            ' The same symbol as the previous converted row keeps that row's new
+                            ' symbol. For Kumiai it stands in dicList, since the counter may have
+                            ' moved on before a symbol was reused.
+                            If dicList.ContainsKey(rtnStrKigouPadLeft) Then
+                                vaulesCurr(intKigouCol) = dicList(rtnStrKigouPadLeft)
+                            Else
+                                vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intElements, "0")
+                            End If
 
                         End If
 

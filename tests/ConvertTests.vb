@@ -65,6 +65,12 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub RepeatedKumiaiSymbolKeepsItsFirstNewSymbol()
+        Dim rows = {Ui.Kumiai("120", "345"), Ui.Kumiai("77", "12"), Ui.Kumiai("0120", "9"), Ui.Kumiai("0120", "10")}
+        ConvertAndCheck(rows, 4, 14, 9999, {0, 1, 2, 3}, {0, 1, 0, 0})
+    End Sub
+
+    <Fact>
     Public Sub ChecksStopBeforeWritingAnything()
         Dim inFile = Ui.Input(Ui.Kumiai("120", "345"))
         Dim outDir = Ui.NewFolder()
