@@ -36,7 +36,7 @@ Partial Class frmMemoryOut
         Me.txtMemory.ReadOnly = True
         Me.txtMemory.ScrollBars = System.Windows.Forms.ScrollBars.Both
         Me.txtMemory.Size = New System.Drawing.Size(600, 320)
-        Me.txtMemory.TabIndex = 0
+        Me.txtMemory.TabIndex = 1
         Me.txtMemory.WordWrap = False
         '
         'btnClose
@@ -47,7 +47,7 @@ Partial Class frmMemoryOut
         Me.btnClose.Location = New System.Drawing.Point(472, 342)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(140, 27)
-        Me.btnClose.TabIndex = 1
+        Me.btnClose.TabIndex = 0
         Me.btnClose.Text = "閉じる"
         Me.btnClose.UseVisualStyleBackColor = True
         '
