@@ -31,4 +31,32 @@ Public Class StartTests
         Application.DoEvents()
     End Sub
 
+    <Fact>
+    Public Sub PicksInputFileAndOutputFolder()
+        Dim frm As New frmChange
+        frm.Show()
+        Dim inFile = Ui.Input("2")
+        ' Mono's file dialog: type the path into the empty file-name box and click Open.
+        Ui.Click(frm.Controls("btnOpenFileDialog"),
+            Sub(f)
+                f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = inFile
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+            End Sub)
+        Assert.Equal(inFile, frm.Controls("txtFileName").Text)
+
+        ' Mono's folder dialog: choose the Personal folder and click OK.
+        Ui.Click(frm.Controls("btnOpenFolderDialog"),
+            Sub(f)
+                Dim tree = f.Controls.OfType(Of TreeView).Single()
+                tree.SelectedNode = tree.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Personal")
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+            End Sub)
+        Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\", frm.Controls("txtFolderName").Text)
+        Assert.True(frm.Controls("btnChange").Enabled)
+
+        Ui.Click(frm.Controls("btnOpenFolderDialog"), Sub(f) f.DialogResult = DialogResult.Cancel)
+        Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\", frm.Controls("txtFolderName").Text)
+        frm.Dispose()
+    End Sub
+
 End Class

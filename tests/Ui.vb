@@ -14,27 +14,37 @@ Friend Class Ui
 
     Public Sub New(inFile As String, outFolder As String, ParamArray answers() As DialogResult)
         Dim frm As New frmChange
+        frm.Show()
+        frm.Controls("txtFileName").Text = inFile
+        frm.Controls("txtFolderName").Text = outFolder
+        Click(frm.Controls("btnChange"),
+            Sub(f)
+                If TypeOf f Is frmMemoryOut Then
+                    LogText = f.Controls("txtMemory").Text
+                    CType(f.Controls("btnClose"), Button).PerformClick()
+                ElseIf f.GetType().Name = "MessageBoxForm" Then
+                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                    f.DialogResult = If(Messages.Count <= answers.Length, answers(Messages.Count - 1), DialogResult.OK)
+                End If
+            End Sub)
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the button. Meanwhile a timer hands each other window that is open and not yet
+    ''' answered to answer, as the modal loops of the click let it tick.
+    ''' </summary>
+    Public Shared Sub Click(button As Control, answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                    If f.DialogResult <> DialogResult.None Then Continue For
-                    If TypeOf f Is frmMemoryOut Then
-                        LogText = f.Controls("txtMemory").Text
-                        CType(f.Controls("btnClose"), Button).PerformClick()
-                    ElseIf f.GetType().Name = "MessageBoxForm" Then
-                        Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                        f.DialogResult = If(Messages.Count <= answers.Length, answers(Messages.Count - 1), DialogResult.OK)
-                    End If
+                    If f IsNot button.FindForm() AndAlso f.DialogResult = DialogResult.None Then answer(f)
                 Next
             End Sub
-        frm.Show()
-        frm.Controls("txtFileName").Text = inFile
-        frm.Controls("txtFolderName").Text = outFolder
         timer.Start()
-        CType(frm.Controls("btnChange"), Button).PerformClick()
+        CType(button, Button).PerformClick()
         timer.Stop()
-        frm.Dispose()
     End Sub
 
     Public Shared Function Message(code As String, Optional xxxx As String = "XXXX") As String
