@@ -36,6 +36,7 @@ Public Class StartTests
         Dim frm As New frmChange
         frm.Show()
         Dim inFile = Ui.Input("2")
+        Dim personal = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\"
         ' Mono's file dialog: type the path into the empty file-name box and click Open.
         Ui.Click(frm.Controls("btnOpenFileDialog"),
             Sub(f)
@@ -51,11 +52,11 @@ Public Class StartTests
                 tree.SelectedNode = tree.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Personal")
                 f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             End Sub)
-        Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\", frm.Controls("txtFolderName").Text)
+        Assert.Equal(personal, frm.Controls("txtFolderName").Text)
         Assert.True(frm.Controls("btnChange").Enabled)
 
         Ui.Click(frm.Controls("btnOpenFolderDialog"), Sub(f) f.DialogResult = DialogResult.Cancel)
-        Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\", frm.Controls("txtFolderName").Text)
+        Assert.Equal(personal, frm.Controls("txtFolderName").Text)
         frm.Dispose()
     End Sub
 
