@@ -7,9 +7,10 @@ Public Class ConvertTests
     ''' <summary>
     ''' Converts the rows with Yes to M11001 into a new output folder and checks the three files
     ''' and the log window: converted row j gets the first new symbol plus kigouSteps(j) and the
-    ''' first new number plus j; the other rows stay as they were. Returns the output folder.
+    ''' first new number plus j; the other rows stay as they were. Returns the first converted row's
+    ''' fields.
     ''' </summary>
-    Private Function ConvertAndCheck(rows() As String, idxKigou As Integer, idxKubun As Integer, maxKigou As Integer, converted() As Integer, kigouSteps() As Integer) As String
+    Private Function ConvertAndCheck(rows() As String, idxKigou As Integer, idxKubun As Integer, maxKigou As Integer, converted() As Integer, kigouSteps() As Integer) As String()
         Dim inFile = Ui.Input(rows)
         Dim outDir = Ui.NewFolder()
         Dim run = New Ui(inFile, outDir & "\", DialogResult.Yes)
@@ -46,22 +47,21 @@ Public Class ConvertTests
         Assert.Contains("データ出力件数:          " & rows.Length & "件", log)
         Assert.Contains(Path.GetFileName(listFile), log)
         Assert.Equal(3, Directory.GetFiles(outDir).Length)
-        Return outDir
+        Return first
     End Function
 
     <Fact>
     Public Sub ConvertsKumiaiAndKyoukaiFiles()
         Dim kumiai = {Ui.Kumiai("120", "345"), Ui.Kumiai("120", "346"), "9,neither,layout",
                       Ui.Kumiai("77", "12"), Ui.Kumiai("12345", "1"), Ui.Kumiai("78", "13")}
-        Dim outDir = ConvertAndCheck(kumiai, 4, 14, 9999, {0, 1, 3, 5}, {0, 0, 1, 2})
-        Dim first = File.ReadAllLines(Path.Combine(outDir, "data.csv"), Ui.ShiftJis)(0).Split(","c)
+        Dim first = ConvertAndCheck(kumiai, 4, 14, 9999, {0, 1, 3, 5}, {0, 0, 1, 2})
         Assert.Matches("^\d{4}$", first(4))
         Assert.Matches("^\d{7}$", first(5))
         Assert.True(CInt(first(4)) > 120 AndAlso CInt(first(5)) > 345)
 
         Dim kyoukai = {Ui.Row("6", 150, 1, 11, "10", "5"), Ui.Row("8", 150, 1, 11, "10", "6"), Ui.Row("6", 150, 1, 11, "20", "7")}
-        outDir = ConvertAndCheck(kyoukai, 1, 11, 99999999, {0, 1, 2}, {0, 0, 1})
-        Assert.True(File.Exists(Path.Combine(outDir, "data_1_00000001_0000001.csv")))
+        first = ConvertAndCheck(kyoukai, 1, 11, 99999999, {0, 1, 2}, {0, 0, 1})
+        Assert.Equal({"00000001", "0000001"}, {first(1), first(2)})
     End Sub
 
     <Fact>
