@@ -59,7 +59,7 @@ Public Class clsOutPut
             DispMsgBox = MsgBox(strMsg, btnStyle Or msgStyle, strSystemTitle)
 
         Catch ex As Exception
-            MsgBox("M03005", MsgBoxStyle.Critical, strSystemTitle)
+            MsgBox(My.Resources.resMessage.M03005, MsgBoxStyle.Critical, strSystemTitle)
             ' Every failure comes back as Abort, whatever button style was asked for.
             Return MsgBoxResult.Abort
         End Try
@@ -108,12 +108,13 @@ Public Class clsOutPut
             '-- ファイル書込 --
             File.WriteAllText(strFileName, strContent)
 
-            ' The dialog is shown only after the write succeeds. Any exception above ends the
-            ' method silently, so no log window appears.
+            ' The dialog is shown only after the write succeeds. Any exception above shows M15002
+            ' with its reason in place of the log window.
             frmMemoryOutShow.ShowDialog()
+            frmMemoryOutShow.Dispose()
 
         Catch ex As Exception
-
+            DispMsgBox("M15002", MsgBoxStyle.OkOnly, MsgBoxStyle.Critical, ex.Message)
         End Try
 
     End Sub

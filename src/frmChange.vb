@@ -242,6 +242,10 @@ Public Class frmChange
         ' a second conversion.
         Me.Enabled = False
 
+        Dim sr As System.IO.StreamReader = Nothing
+        Dim sw_detail As System.IO.StreamWriter = Nothing
+        Dim sw_mem As System.IO.StreamWriter = Nothing
+
         Try
 
             Dim intElements As Integer
@@ -265,13 +269,11 @@ Public Class frmChange
             Dim retKumiaiOrKyoukai As KumiaiKyoukaiFlg
             Dim Lines As Integer
 
-            Dim sr As System.IO.StreamReader
-
             Dim dicList As Dictionary(Of String, String)
 
             ' input ファイル読み込み
             sr = New System.IO.StreamReader(strInFile, shift_jis)
-            Dim sw_detail As System.IO.StreamWriter = New System.IO.StreamWriter(strOutPath, False, shift_jis)
+            sw_detail = New System.IO.StreamWriter(strOutPath, False, shift_jis)
 
             '桁数 ファイルから取得
             intElements = 0
@@ -288,7 +290,6 @@ Public Class frmChange
 
             dicList = New Dictionary(Of String, String)
 
-            Dim sw_mem As System.IO.StreamWriter
             sw_mem = Nothing
 
             ' input ファイル ライン数取得
@@ -550,8 +551,12 @@ Public Class frmChange
             Call _msgOut.DispMemory(strMemMsg, StartTime, strInFile, strOutPath, cntTotal, cntOutCsv, _strListName, strOutFile)
 
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
+            If sw_detail IsNot Nothing Then sw_detail.Close()
+            If sw_mem IsNot Nothing Then sw_mem.Close()
             _frmProg.Close()
             Me.Enabled = True
+            _rtnMsg = _msgOut.DispMsgBox("M15001", MsgBoxStyle.OkOnly, MsgBoxStyle.Critical, ex.Message, "")
         End Try
 
     End Sub
@@ -631,7 +636,7 @@ Public Class frmChange
             swList.Flush()
 
         Catch ex As Exception
-
+            Throw
         End Try
 
         Return swList

@@ -71,6 +71,17 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub ConversionErrorIsShown()
+        Dim outDir = Ui.NewFolder()
+        Dim blocked = Directory.CreateDirectory(Path.Combine(outDir, "data_1_00000001_0000001.csv")).FullName
+        Dim reason = Assert.ThrowsAny(Of Exception)(Function() New StreamWriter(blocked)).Message
+        Dim run = New Ui(Ui.Input(Ui.Row("6", 150, 1, 11, "10", "5")), outDir & "\", DialogResult.Yes)
+        Assert.Equal({Ui.Message("M11001"), Ui.Message("M15001", reason)}, run.Messages)
+        Assert.Null(run.LogText)
+        Assert.Empty(Directory.GetFiles(outDir, "*.log"))
+    End Sub
+
+    <Fact>
     Public Sub ChecksStopBeforeWritingAnything()
         Dim inFile = Ui.Input(Ui.Kumiai("120", "345"))
         Dim outDir = Ui.NewFolder()
