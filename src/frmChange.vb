@@ -161,7 +161,7 @@ Public Class frmChange
         Dim StartTime As Date
 
         Dim strInFile As String = ""
-        Dim strOutFile As String = ""
+        Dim strOutFolder As String = ""
         Dim strOutPath As String = ""
 
         cntOutCsv = 0
@@ -171,7 +171,7 @@ Public Class frmChange
         ' A new list is made for each run, so the summary shows only this run's files.
         _strListName = New ArrayList
         strInFile = txtFileName.Text.Trim()
-        strOutFile = txtFolderName.Text.Trim()
+        strOutFolder = txtFolderName.Text.Trim()
 
         _rtnMsg = _msgOut.DispMsgBox("M11001", MsgBoxStyle.YesNo, MsgBoxStyle.Question, "", "")
         '「いいえ」を選択された際に、処理を中止する
@@ -193,9 +193,9 @@ Public Class frmChange
         End Try
 
         Try
-            Path.GetFullPath(strOutFile)
+            Path.GetFullPath(strOutFolder)
         Catch ex As Exception
-            _rtnMsg = _msgOut.DispMsgBox("M12001", MsgBoxStyle.OkOnly, MsgBoxStyle.Critical, strOutFile, "")
+            _rtnMsg = _msgOut.DispMsgBox("M12001", MsgBoxStyle.OkOnly, MsgBoxStyle.Critical, strOutFolder, "")
             Exit Sub
         End Try
 
@@ -205,22 +205,22 @@ Public Class frmChange
         End If
 
         'フォルダが存在しません
-        If Not System.IO.Directory.Exists(strOutFile) Then
-            _rtnMsg = _msgOut.DispMsgBox("M12002", MsgBoxStyle.OkOnly, MsgBoxStyle.Critical, strOutFile, "")
+        If Not System.IO.Directory.Exists(strOutFolder) Then
+            _rtnMsg = _msgOut.DispMsgBox("M12002", MsgBoxStyle.OkOnly, MsgBoxStyle.Critical, strOutFolder, "")
             Exit Sub
         End If
 
         ' 入力フォルダと出力フォルダが同一チェック
-        If strOutFile.TrimEnd("\"c) = System.IO.Path.GetDirectoryName(strInFile).TrimEnd("\"c) Then
+        If strOutFolder.TrimEnd("\"c) = System.IO.Path.GetDirectoryName(strInFile).TrimEnd("\"c) Then
             _rtnMsg = _msgOut.DispMsgBox("M12003", MsgBoxStyle.OkOnly, MsgBoxStyle.Critical, "", "")
             Exit Sub
         End If
 
-        If Not strOutFile.EndsWith("\") Then
-            strOutFile = strOutFile & "\"
+        If Not strOutFolder.EndsWith("\") Then
+            strOutFolder = strOutFolder & "\"
         End If
 
-        strOutPath = strOutFile & System.IO.Path.GetFileName(strInFile)
+        strOutPath = strOutFolder & System.IO.Path.GetFileName(strInFile)
 
         ' Only the main output file is checked for an existing copy.
         If System.IO.File.Exists(strOutPath) Then
@@ -248,7 +248,7 @@ Public Class frmChange
 
         Try
 
-            Dim intElements As Integer
+            Dim intKetaKigou As Integer
             Dim intKetaBangou As Integer
 
             Dim mstrRowdata As String = ""
@@ -267,7 +267,7 @@ Public Class frmChange
             Dim intKubunCol As Integer
 
             Dim retKumiaiOrKyoukai As KumiaiKyoukaiFlg
-            Dim Lines As Integer
+            Dim intElements As Integer
 
             Dim dicList As Dictionary(Of String, String)
 
@@ -276,7 +276,7 @@ Public Class frmChange
             sw_detail = New System.IO.StreamWriter(strOutPath, False, shift_jis)
 
             '桁数 ファイルから取得
-            intElements = 0
+            intKetaKigou = 0
 
             Dim isMakeBngou As Boolean = True
 
@@ -314,10 +314,10 @@ Public Class frmChange
                 mstrRowdata = sr.ReadLine()
 
                 cntTotal += 1
-                Lines = Split(mstrRowdata, DELIMITCOM).Length
+                intElements = Split(mstrRowdata, DELIMITCOM).Length
 
                 '最初の数値で指定してGyousuを読むとる場所が異なる
-                If mstrRowdata.StartsWith("2") And Lines = Elements.Kumiai Then
+                If mstrRowdata.StartsWith("2") And intElements = Elements.Kumiai Then
 
 
                     ReDim vaulesCurr(Elements.Kumiai)
@@ -328,10 +328,10 @@ Public Class frmChange
                     intBangouCol = IdxBangou.Kumiai
                     intKubunCol = IdxKubun.Kumiai
 
-                    intElements = KetaKigou.Kumiai
+                    intKetaKigou = KetaKigou.Kumiai
 
                 ElseIf (mstrRowdata.StartsWith("6") _
-                    Or mstrRowdata.StartsWith("8")) And Lines = Elements.Kyoukai Then
+                    Or mstrRowdata.StartsWith("8")) And intElements = Elements.Kyoukai Then
 
                     ReDim vaulesCurr(Elements.Kyoukai)
                     ' Rowlineより取得する
@@ -341,7 +341,7 @@ Public Class frmChange
                     intBangouCol = IdxBangou.Kyoukai
                     intKubunCol = IdxKubun.Kyoukai
 
-                    intElements = KetaKigou.Kyoukai
+                    intKetaKigou = KetaKigou.Kyoukai
 
                     '社保共済
                 Else
@@ -355,21 +355,21 @@ Public Class frmChange
 
                 vaulesCurr = Split(mstrRowdata, DELIMITCOM)
 
-                Dim rtnStrKigou As String
+                Dim rtnCurrBangou As String
 
                 Dim rtnCurrkigou As String = vaulesCurr(intKigouCol)
 
                 ' Padding to the record's symbol width makes keys comparable. For a Kumiai record,
                 ' "12" becomes "0012".
-                Dim rtnStrKigouPadLeft As String = rtnCurrkigou.PadLeft(intElements, "0")
+                Dim rtnStrKigouPadLeft As String = rtnCurrkigou.PadLeft(intKetaKigou, "0")
 
-                rtnStrKigou = vaulesCurr(intBangouCol)
-                Dim rtnStrBangou As String = ""
+                rtnCurrBangou = vaulesCurr(intBangouCol)
+                Dim strListFileName As String = ""
 
 
                 '桁数確認
                 '事業所 調査客体確認
-                If vaulesCurr(intKigouCol).Length > intElements Or _
+                If vaulesCurr(intKigouCol).Length > intKetaKigou Or _
                     vaulesCurr(intBangouCol).Length > intKetaBangou Then
                     sw_detail.WriteLine(mstrRowdata)
                     sw_detail.Flush()
@@ -382,7 +382,7 @@ Public Class frmChange
                             ' Only the first Kumiai row is parsed as integers, in rndmStart. A
                             ' non-numeric row is copied unchanged and leaves isMakeBngou True, so
                             ' the next qualifying row becomes the first.
-                            If Not IsNumeric(rtnCurrkigou) Or Not IsNumeric(rtnStrKigou) Then
+                            If Not IsNumeric(rtnCurrkigou) Or Not IsNumeric(rtnCurrBangou) Then
                                 sw_detail.WriteLine(mstrRowdata)
                                 sw_detail.Flush()
                                 cntOutCsv += 1
@@ -390,7 +390,7 @@ Public Class frmChange
                             End If
 
                             '開始番号開始取得
-                            rndmStart(rtnCurrkigou, rtnStrKigou, intAllCntKigou, intAllCntBangou)
+                            rndmStart(rtnCurrkigou, rtnCurrBangou, intAllCntKigou, intAllCntBangou)
 
                         Else
                             ' Kyoukai counters always start at 1 rather than at a random value.
@@ -399,7 +399,7 @@ Public Class frmChange
                         End If
 
                         '出力順計算　最初
-                        vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intElements, "0")
+                        vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intKetaKigou, "0")
                         vaulesCurr(intBangouCol) = intAllCntBangou.ToString().PadLeft(intKetaBangou, "0")
 
                         '読込ファイル作成 記号 番号 調査客体番号 0 1 21 2 
@@ -410,13 +410,13 @@ Public Class frmChange
                         cntOutCsv += 1
 
                         cntCsv += 1
-                        ' rtnStrBangou receives the list file path. The file name carries the new
+                        ' strListFileName receives the list file path. The file name carries the new
                         ' symbol and number of the first row it holds.
-                        sw_mem = createList(strOutPath, cntCsv, vaulesCurr(intKigouCol), vaulesCurr(intBangouCol), rtnStrBangou)
+                        sw_mem = createList(strOutPath, cntCsv, vaulesCurr(intKigouCol), vaulesCurr(intBangouCol), strListFileName)
 
 
                         ' 読込ファイル作成
-                        mstrRowdata = createLine(1, rtnCurrkigou, rtnStrKigou, vaulesCurr(intKubunCol), vaulesCurr(intKigouCol), vaulesCurr(intBangouCol))
+                        mstrRowdata = createLine(1, rtnCurrkigou, rtnCurrBangou, vaulesCurr(intKubunCol), vaulesCurr(intKigouCol), vaulesCurr(intBangouCol))
 
                         sw_mem.WriteLine(mstrRowdata)
                         sw_mem.Flush()
@@ -462,7 +462,7 @@ Public Class frmChange
                                     intAllCntKigou = 1
                                 End If
 
-                                vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intElements, "0")
+                                vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intKetaKigou, "0")
 
                                 'dictionary object
                                 If retKumiaiOrKyoukai = KumiaiKyoukaiFlg.Kumiai Then
@@ -480,7 +480,7 @@ Public Class frmChange
                             If dicList.ContainsKey(rtnStrKigouPadLeft) Then
                                 vaulesCurr(intKigouCol) = dicList(rtnStrKigouPadLeft)
                             Else
-                                vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intElements, "0")
+                                vaulesCurr(intKigouCol) = intAllCntKigou.ToString().PadLeft(intKetaKigou, "0")
                             End If
 
                         End If
@@ -507,15 +507,15 @@ Public Class frmChange
 
                         If cntCsv Mod 1000000 = 0 Then
                             sw_mem.Close()
-                            '最初のrtnStrBangouは取得できるが最後がnullなのでローカル変数作成して取得
-                            sw_mem = createList(strOutPath, CInt(cntCsv / 1000000 + 1), vaulesCurr(intKigouCol), vaulesCurr(intBangouCol), rtnStrBangou)
+                            '最初のstrListFileNameは取得できるが最後がnullなのでローカル変数作成して取得
+                            sw_mem = createList(strOutPath, CInt(cntCsv / 1000000 + 1), vaulesCurr(intKigouCol), vaulesCurr(intBangouCol), strListFileName)
 
                         End If
 
                         cntCsv += 1
 
                         '「読込ファイル作成」
-                        mstrRowdata = createLine(cntCsv Mod 1000000, rtnCurrkigou, rtnStrKigou, vaulesCurr(intKubunCol), vaulesCurr(intKigouCol), vaulesCurr(intBangouCol))
+                        mstrRowdata = createLine(cntCsv Mod 1000000, rtnCurrkigou, rtnCurrBangou, vaulesCurr(intKubunCol), vaulesCurr(intKigouCol), vaulesCurr(intBangouCol))
 
                         sw_mem.WriteLine(mstrRowdata)
                         sw_mem.Flush()
@@ -548,7 +548,7 @@ Public Class frmChange
             strMemMsg = StartTime.ToString("yyyy年MM月dd日（ddd） HH:mm:ss") & " ～ " _
                 & EndTime.ToString("yyyy年MM月dd日（ddd） HH:mm:ss")
 
-            Call _msgOut.DispMemory(strMemMsg, StartTime, strInFile, strOutPath, cntTotal, cntOutCsv, _strListName, strOutFile)
+            Call _msgOut.DispMemory(strMemMsg, StartTime, strInFile, strOutPath, cntTotal, cntOutCsv, _strListName, strOutFolder)
 
         Catch ex As Exception
             If sr IsNot Nothing Then sr.Close()
