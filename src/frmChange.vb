@@ -568,41 +568,39 @@ Public Class frmChange
     ''' </summary>
     Private Sub rndmStart(ByVal strKigou As String, ByVal strBangou As String, ByRef intStartZigyou As Integer, ByRef intStartTyousa As Integer)
 
-        Dim MinValue As Integer
-        Dim MaxValue As Integer
+        Dim KigouValue As Integer
         Dim BangouValue As Integer
-        Dim ZigyouValue As Integer
-
-        Dim strValue As String = ""
+        Dim MaxValue As Integer
+        Dim MinValue As Integer
 
         Dim r As New Random()
 
-        ZigyouValue = 0
-        BangouValue = 0
+        MinValue = 0
+        MaxValue = 0
 
         Try
-            MinValue = Math.Abs(CInt(strKigou))
-            MaxValue = Math.Abs(CInt(strBangou))
+            KigouValue = Math.Abs(CInt(strKigou))
+            BangouValue = Math.Abs(CInt(strBangou))
 
-            If MinValue >= MAX_KIGOU_KUMIAI Then
-                ZigyouValue = 1
-                BangouValue = MAX_KIGOU_KUMIAI
+            If KigouValue >= MAX_KIGOU_KUMIAI Then
+                MinValue = 1
+                MaxValue = MAX_KIGOU_KUMIAI
             Else
-                ZigyouValue = MinValue + 1
-                BangouValue = 10000
+                MinValue = KigouValue + 1
+                MaxValue = 10000
             End If
-            intStartZigyou = CInt(r.Next(ZigyouValue, BangouValue).ToString())
+            intStartZigyou = r.Next(MinValue, MaxValue)
 
-            ZigyouValue = 0
-            BangouValue = 0
-            If MaxValue >= MAX_BANGOU Then
-                ZigyouValue = 1
-                BangouValue = MAX_BANGOU
+            MinValue = 0
+            MaxValue = 0
+            If BangouValue >= MAX_BANGOU Then
+                MinValue = 1
+                MaxValue = MAX_BANGOU
             Else
-                ZigyouValue = MaxValue + 1
-                BangouValue = 10000000
+                MinValue = BangouValue + 1
+                MaxValue = 10000000
             End If
-            intStartTyousa = CInt(r.Next(ZigyouValue, BangouValue).ToString())
+            intStartTyousa = r.Next(MinValue, MaxValue)
         Catch ex As Exception
 
         End Try
