@@ -73,7 +73,7 @@ Public Class frmChange
 #Region "File Select Button Action"
 
     ' ファイルを開く
-    Private Sub btnOpenDialog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFileDialog.Click
+    Private Sub btnOpenFileDialog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFileDialog.Click
 
         ' The designer sets a placeholder FileName, so it is cleared before the dialog opens.
         ofdFileFromExtraSystem.FileName = ""
@@ -151,7 +151,7 @@ Public Class frmChange
 #End Region
 
     '変換ボタン
-    Private Sub bthChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
+    Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
 
         Dim outMem As New frmMemoryOut
         Dim _frmProg As frmProg
