@@ -14,7 +14,6 @@ Public Class clsOutPut
     ''' </summary>
     Private Const strSETXXXX As String = "XXXX"
     Private Const strSETYYYY As String = "YYYY"
-    Private strMemLog As String
 
     ''' <summary>
     ''' メッセージボックスの表示

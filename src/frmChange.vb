@@ -153,7 +153,6 @@ Public Class frmChange
     '変換ボタン
     Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
 
-        Dim outMem As New frmMemoryOut
         Dim _frmProg As frmProg
         Dim cntTotal As Integer
         Dim cntOutCsv As Integer
@@ -656,11 +655,7 @@ Public Class frmChange
 
         Dim values() As String = {stringCntNo, strKigou, strBangou, strKubun, strZigyo, strTyousa}
 
-        Dim line As String = ""
-
-        line = String.Join(DELIMITCOM, values)
-
-        Return line
+        Return String.Join(DELIMITCOM, values)
 
     End Function
 
